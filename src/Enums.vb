@@ -56,3 +56,8 @@ Friend Enum enumMarkupElements As Integer
     measurerect = 1017
     arearect = 2017
 End Enum
+
+Friend Enum enumLoadedFormat As Integer
+    LOADED_FORMAT_DXF = 1
+    LOADED_FORMAT_PLT = 2
+End Enum

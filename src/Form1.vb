@@ -673,6 +673,10 @@ Public Class Form1
         Form_Print.Show()
     End Sub
 
+    Private Sub LopetaToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles LopetaToolStripMenuItem.Click
+        Me.Close()
+    End Sub
+
     Private Sub OhjelmastaToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles OhjelmastaToolStripMenuItem.Click
         AboutBox1.Show()
     End Sub
