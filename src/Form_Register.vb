@@ -20,7 +20,7 @@ Public Class Form_Register
     Private Function CHECK_INTERNET_CONNECTION() As Boolean
         Try
             Using client = New System.Net.WebClient()
-                Using stream = client.OpenRead("https://www.brasavio.net")
+                Using stream = client.OpenRead(System.Configuration.ConfigurationManager.AppSettings("RegistrationProbe"))
                     Return True
                 End Using
             End Using
