@@ -108,7 +108,7 @@ Public Class Form1
                 Button2.Enabled = True
             End If
 
-            AxScviewer1.GetPageSize(1, dWidth, dHeight)
+            AxScviewer1.GetPageSize(0, dWidth, dHeight)
             lblPagesize.Text = "Koko: " & Math.Round(dWidth, 0) & " x " & Math.Round(dHeight, 0) & " mm"
             Return True
         Catch
