@@ -633,7 +633,7 @@ Namespace AxSCVIEWERLib
 
         ''' <summary>
         ''' Writes the image at scale times the page's size in pixels at dpi, as TIFF, PNG, JPEG
-        ''' (through System.Drawing, which takes the path as it is given) or a one-page PDF.
+        ''' through System.Drawing's encoders, or as a one-page PDF holding it.
         ''' </summary>
         Private Sub WriteImage(ByVal image As Bitmap, ByVal fileName As String, ByVal type As String, ByVal scale As Double, ByVal dpi As Integer)
             Dim pageDpi As Single = m_Pages(m_Page).Dpi
@@ -646,19 +646,29 @@ Namespace AxSCVIEWERLib
                 g.DrawImage(image, New Rectangle(0, 0, output.Width, output.Height))
             End Using
             image.Dispose()
+            Dim format As ImageFormat = Nothing
             Select Case UCase(type)
-                Case "TIFF" : output.Save(fileName, ImageFormat.Tiff)
-                Case "PNG" : output.Save(fileName, ImageFormat.Png)
-                Case "JPEG" : output.Save(fileName, ImageFormat.Jpeg)
-                Case Else
-                    Using png As New MemoryStream()
-                        output.Save(png, ImageFormat.Png)
-                        Dim builder As New UglyToad.PdfPig.Writer.PdfDocumentBuilder()
-                        Dim w As Double = output.Width / output.HorizontalResolution * 72, h As Double = output.Height / output.VerticalResolution * 72
-                        builder.AddPage(w, h).AddPng(png.ToArray(), New UglyToad.PdfPig.Core.PdfRectangle(0, 0, w, h))
-                        File.WriteAllBytes(fileName, builder.Build())
-                    End Using
+                Case "TIFF" : format = ImageFormat.Tiff
+                Case "PNG" : format = ImageFormat.Png
+                Case "JPEG" : format = ImageFormat.Jpeg
             End Select
+            If format IsNot Nothing Then
+                Using stream As New MemoryStream()
+                    output.Save(stream, format)
+                    File.WriteAllBytes(fileName, stream.ToArray())
+                End Using
+                ' Mono's Image.FromFile finds the path through File, which maps "\" under MONO_IOMAP,
+                ' then opens it as written: such a path is written that way too, to read back.
+                If fileName.Contains("\") Then output.Save(fileName, format)
+            Else
+                Using png As New MemoryStream()
+                    output.Save(png, ImageFormat.Png)
+                    Dim builder As New UglyToad.PdfPig.Writer.PdfDocumentBuilder()
+                    Dim w As Double = output.Width / output.HorizontalResolution * 72, h As Double = output.Height / output.VerticalResolution * 72
+                    builder.AddPage(w, h).AddPng(png.ToArray(), New UglyToad.PdfPig.Core.PdfRectangle(0, 0, w, h))
+                    File.WriteAllBytes(fileName, builder.Build())
+                End Using
+            End If
             output.Dispose()
         End Sub
 
