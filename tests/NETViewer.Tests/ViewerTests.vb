@@ -37,6 +37,17 @@ Public Class ViewerTests
     End Sub
 
     <Fact>
+    Public Sub APlotFileCountsThePensItsCommandsSelect()
+        Dim file As String = TempFile("plot.plt")
+        IO.File.WriteAllText(file, "IN;SP1;PD0,0,100,100;SP2;PA0,0;SP1;SP0;")
+        Dim form = Open(StartProgram(), file)
+        Run(Sub()
+                Assert.Equal("Sivuja: 1", form.lblPageCount.Text)
+                Assert.Equal("Kyniä: 2", form.lblPens.Text)
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub AFileThatCannotBeReadShowsAnError()
         Dim file As String = TempFile("broken.png")
         IO.File.WriteAllText(file, "not an image")
