@@ -45,7 +45,7 @@ Public Class RegistrationTests
             Assert.DoesNotContain("&amp;amp;", received)
             Assert.False(IO.File.Exists(NET_Viewer.Module_Variables.strPersonalDataFolder & "/NETV_0_ERROR.jpg"))
         Finally
-            service.Kill()
+            If Not service.HasExited Then service.Kill()
             service.WaitForExit()
         End Try
     End Sub
