@@ -61,8 +61,16 @@ Namespace ServiceReference_Brasavio
 
         Public Function SET_REGISTERATION(ByVal strXML As String, ByVal strPASSWD As String) As String
             Dim inValue As New NET_Viewer.ServiceReference_Brasavio.SET_REGISTERATIONRequest(New NET_Viewer.ServiceReference_Brasavio.SET_REGISTERATIONRequestBody With {.strXML = strXML, .strPASSWD = strPASSWD})
-            Dim retVal As NET_Viewer.ServiceReference_Brasavio.SET_REGISTERATIONResponse = CType(Me, NET_Viewer.ServiceReference_Brasavio.wc_NettiViewerSoap).SET_REGISTERATION(inValue)
-            Return retVal.Body.SET_REGISTERATIONResult
+            ' Mono's channel may end a call through the caller's SynchronizationContext, which a form's
+            ' thread holds blocked while it waits: the call runs without one.
+            Dim context As System.Threading.SynchronizationContext = System.Threading.SynchronizationContext.Current
+            System.Threading.SynchronizationContext.SetSynchronizationContext(Nothing)
+            Try
+                Dim retVal As NET_Viewer.ServiceReference_Brasavio.SET_REGISTERATIONResponse = CType(Me, NET_Viewer.ServiceReference_Brasavio.wc_NettiViewerSoap).SET_REGISTERATION(inValue)
+                Return retVal.Body.SET_REGISTERATIONResult
+            Finally
+                System.Threading.SynchronizationContext.SetSynchronizationContext(context)
+            End Try
         End Function
 
         Function SET_REGISTERATIONAsync(ByVal request As NET_Viewer.ServiceReference_Brasavio.SET_REGISTERATIONRequest) As System.Threading.Tasks.Task(Of NET_Viewer.ServiceReference_Brasavio.SET_REGISTERATIONResponse) Implements NET_Viewer.ServiceReference_Brasavio.wc_NettiViewerSoap.SET_REGISTERATIONAsync
