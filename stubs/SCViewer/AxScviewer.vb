@@ -138,6 +138,7 @@ Namespace AxSCVIEWERLib
                         Next
                     End Using
                 Case ".dxf", ".plt"
+                    ' Read, so that a file that cannot be read raises its error.
                     File.ReadAllBytes(fileName)
                     pages.Add(New Page With {.Image = BlankImage(595, 842), .Dpi = 72, .Text = ""})
                 Case Else
