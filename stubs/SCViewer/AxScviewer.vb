@@ -286,7 +286,7 @@ Namespace AxSCVIEWERLib
         Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
             MyBase.OnPaint(e)
             If m_Pages.Count = 0 Then Return
-            Using bmp As Bitmap = RenderPage(True, True)
+            Using bmp As Bitmap = RenderPage(True)
                 e.Graphics.DrawImage(bmp, m_Offset.X, m_Offset.Y, bmp.Width * m_Scale, bmp.Height * m_Scale)
             End Using
             If m_Dragging And m_Path.Count > 1 Then
@@ -298,19 +298,17 @@ Namespace AxSCVIEWERLib
         End Sub
 
         ''' <summary>
-        ''' The current page as the view draws it: the comparison while one is open, the markups
-        ''' and, when asked and enabled, the watermark.
+        ''' The current page with its markups; as the view draws it, the comparison while one is open
+        ''' and the watermark when enabled.
         ''' </summary>
-        Private Function RenderPage(ByVal withMarkups As Boolean, ByVal withWatermark As Boolean) As Bitmap
-            Dim bmp As Bitmap = New Bitmap(If(m_Compare IsNot Nothing, CompareImage(), m_Pages(m_Page).Image))
+        Private Function RenderPage(ByVal asViewed As Boolean) As Bitmap
+            Dim bmp As Bitmap = New Bitmap(If(asViewed And m_Compare IsNot Nothing, CompareImage(), m_Pages(m_Page).Image))
             Using g As Graphics = Graphics.FromImage(bmp)
                 g.SmoothingMode = SmoothingMode.AntiAlias
-                If withMarkups Then
-                    For Each m As Markup In m_Markups
-                        If m.Page = -1 Or m.Page = m_Page Then DrawMarkup(g, m)
-                    Next
-                End If
-                If withWatermark And EnableWatermark And m_WatermarkText <> "" Then
+                For Each m As Markup In m_Markups
+                    If m.Page = -1 Or m.Page = m_Page Then DrawMarkup(g, m)
+                Next
+                If asViewed And EnableWatermark And m_WatermarkText <> "" Then
                     Dim dpi As Single = m_Pages(m_Page).Dpi
                     Using font As New Font(m_WatermarkFont.FontFamily, m_WatermarkFont.SizeInPoints * dpi / 72, m_WatermarkFont.Style, GraphicsUnit.Pixel), brush As New SolidBrush(m_WatermarkColor)
                         g.TranslateTransform(bmp.Width / 2.0F, bmp.Height / 2.0F)
@@ -614,7 +612,7 @@ Namespace AxSCVIEWERLib
         Public Sub Export(ByVal fileName As String, ByVal type As String, ByVal scale As Double, ByVal margin As enumPaperMargin, ByVal dpi As Integer)
             If m_Pages.Count = 0 Then Return
             If UCase(type) <> "DXF" Then
-                WriteImage(RenderPage(True, False), fileName, type, scale, dpi)
+                WriteImage(RenderPage(False), fileName, type, scale, dpi)
                 Return
             End If
             Dim page As Page = m_Pages(m_Page)
@@ -687,7 +685,7 @@ Namespace AxSCVIEWERLib
                 If Not UseDefaultPrinter Then doc.PrinterSettings.PrinterName = m_Printer
                 AddHandler doc.PrintPage,
                     Sub(sender As Object, e As PrintPageEventArgs)
-                        Using bmp As Bitmap = RenderPage(True, True)
+                        Using bmp As Bitmap = RenderPage(True)
                             Dim dpi As Single = m_Pages(m_Page).Dpi
                             Dim size As New SizeF(bmp.Width / dpi * 100, bmp.Height / dpi * 100)
                             Dim area As Rectangle = e.MarginBounds

@@ -109,8 +109,9 @@ Public Class MarkupTests
         Answers.Enqueue(Png(120, 40))
         Run(Sub()
                 Click(form.BTN_AddCompare)
+                Click(form.PunainenToolStripMenuItem)
                 Click(form.BTN_nelio)
-                Drag(form.AxScviewer1, New Point(10, 10), New Point(form.AxScviewer1.Width - 10, form.AxScviewer1.Height - 10))
+                Drag(form.AxScviewer1, Offset(Middle(form.AxScviewer1), -60, -30), Offset(Middle(form.AxScviewer1), 60, 30))
             End Sub)
         For Each type As String In {".tif", ".png", ".jpg", ".pdf"}
             Dim comparison As String = TempFile("comparison" & type), markups As String = TempFile("markups" & type)
@@ -132,6 +133,7 @@ Public Class MarkupTests
                 End Using
                 Using image As Bitmap = CType(Image.FromFile(markups), Bitmap)
                     Assert.True(Count(image, Function(c) c.R > 200 And c.G < 60 And c.B < 60) > 100)
+                    Assert.True(Count(image, Function(c) c.R < 60 And c.G < 60 And c.B < 60) > 100)
                 End Using
             End If
         Next
