@@ -473,10 +473,9 @@ Public Class Form1
             csXMLData = csXMLData & "<Elements> "
 
             iStart = 0
-            iStart = 2
             Dim iXval As Single
             Dim iYval As Single
-            For iX As Single = iStart To 4
+            For iX As Single = iStart To Math.Min(sChangeCount, 10) - 1
                 iXval = iChangesWidht(iX)
                 iYval = iChangeHeight(iX)
                 csXMLData = csXMLData & "<Element>"
@@ -548,7 +547,6 @@ Public Class Form1
                 Do While intX <= iMaxHeight
                     If bmpResult.GetPixel(intY, intX).ToArgb.ToString <> "-986896" And
                         bmpResult.GetPixel(intY, intX).ToArgb.ToString <> (-1) Then
-                        MsgBox(intY & " x " & intX)
                         If sCounter < 10 Then
                             iChangesWidht(sCounter) = intY
                             iChangeHeight(sCounter) = intX
@@ -564,6 +562,7 @@ Public Class Form1
                 intX = 0
                 intY += 3
             Loop
+            bmpResult.Dispose()
             sChangeCount = sCounter
             Return True
         Catch
