@@ -260,10 +260,10 @@ Public Class Form1
         y2 = centerY + dHeight / 2.0
 
         'Set the boundary
-        csTemp = "<boundary " & "x1=" & Chr(39) & x1.ToString & Chr(39) & " "
-        csTemp = csTemp & "y1=" & Chr(39) & y1.ToString & Chr(39) & " "
-        csTemp = csTemp & "x2=" & Chr(39) & x2.ToString & Chr(39) & " "
-        csTemp = csTemp & "y2=" & Chr(39) & y2.ToString & Chr(39)
+        csTemp = "<boundary " & "x1=" & Chr(39) & x1.ToString(Globalization.CultureInfo.InvariantCulture) & Chr(39) & " "
+        csTemp = csTemp & "y1=" & Chr(39) & y1.ToString(Globalization.CultureInfo.InvariantCulture) & Chr(39) & " "
+        csTemp = csTemp & "x2=" & Chr(39) & x2.ToString(Globalization.CultureInfo.InvariantCulture) & Chr(39) & " "
+        csTemp = csTemp & "y2=" & Chr(39) & y2.ToString(Globalization.CultureInfo.InvariantCulture) & Chr(39)
         csTemp = csTemp & "/>"
 
         csXMLData = csXMLData & csTemp
@@ -481,10 +481,10 @@ Public Class Form1
                 csXMLData = csXMLData & "<Element>"
                 csXMLData = csXMLData & "<type>Circle</type>"
                 csXMLData = csXMLData & "<boundary "
-                csXMLData = csXMLData & "x1=" & Chr(39) & (iXval * 11) & Chr(39) & " "
-                csXMLData = csXMLData & "y1=" & Chr(39) & (iYval * 13) & Chr(39) & " "
-                csXMLData = csXMLData & "x2=" & Chr(39) & (iXval * 15.5) & Chr(39) & " "
-                csXMLData = csXMLData & "y2=" & Chr(39) & (iYval * 16) & Chr(39) & " />"
+                csXMLData = csXMLData & "x1=" & Chr(39) & (iXval * 11).ToString(Globalization.CultureInfo.InvariantCulture) & Chr(39) & " "
+                csXMLData = csXMLData & "y1=" & Chr(39) & (iYval * 13).ToString(Globalization.CultureInfo.InvariantCulture) & Chr(39) & " "
+                csXMLData = csXMLData & "x2=" & Chr(39) & (iXval * 15.5).ToString(Globalization.CultureInfo.InvariantCulture) & Chr(39) & " "
+                csXMLData = csXMLData & "y2=" & Chr(39) & (iYval * 16).ToString(Globalization.CultureInfo.InvariantCulture) & Chr(39) & " />"
 
                 csXMLData = csXMLData & "<radius>25</radius>"
                 csXMLData = csXMLData & "<layer>0</layer>"

@@ -463,8 +463,8 @@ Namespace AxSCVIEWERLib
                 Dim boundary As Xml.XmlNode = element.SelectSingleNode("boundary")
                 If boundary Is Nothing Then Continue For
                 Dim m As Markup = NewMarkup(If(element.SelectSingleNode("type")?.InnerText = "Circle", enumMarkupDrawType.enumMarkup_Ellipse, enumMarkupDrawType.enumMarkup_Rectangle))
-                m.Points.Add(New PointF(CSng(boundary.Attributes("x1").Value) * factor, CSng(boundary.Attributes("y1").Value) * factor))
-                m.Points.Add(New PointF(CSng(boundary.Attributes("x2").Value) * factor, CSng(boundary.Attributes("y2").Value) * factor))
+                m.Points.Add(New PointF(System.Xml.XmlConvert.ToSingle(boundary.Attributes("x1").Value) * factor, System.Xml.XmlConvert.ToSingle(boundary.Attributes("y1").Value) * factor))
+                m.Points.Add(New PointF(System.Xml.XmlConvert.ToSingle(boundary.Attributes("x2").Value) * factor, System.Xml.XmlConvert.ToSingle(boundary.Attributes("y2").Value) * factor))
                 If element.SelectSingleNode("page") IsNot Nothing Then m.Page = CInt(element.SelectSingleNode("page").InnerText)
                 If element.SelectSingleNode("color") IsNot Nothing Then m.Color = ColorTranslator.FromHtml(element.SelectSingleNode("color").InnerText)
                 If element.SelectSingleNode("linewidth") IsNot Nothing Then m.Width = CSng(Val(element.SelectSingleNode("linewidth").InnerText))

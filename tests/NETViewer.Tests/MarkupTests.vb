@@ -93,7 +93,17 @@ Public Class MarkupTests
                 Assert.True(Count(Snapshot(form.AxScviewer1), Function(c) c.ToArgb() = Color.Red.ToArgb()) > 100)
             End Sub)
         Shown.Clear()
-        Run(Sub() Click(form.BTN_markchanges))
+        Run(Sub()
+                ' The one change found, at (25, 21), is marked by a circle whose right edge is at 387.5,
+                ' written with a point under a locale with a decimal comma too.
+                Dim culture = Threading.Thread.CurrentThread.CurrentCulture
+                Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("fi-FI")
+                Try
+                    Click(form.BTN_markchanges)
+                Finally
+                    Threading.Thread.CurrentThread.CurrentCulture = culture
+                End Try
+            End Sub)
         Assert.Empty(Shown)
         Run(Sub()
                 Assert.Equal(1, form.sChangeCount)
