@@ -29,9 +29,9 @@ Public Class Form1
 
                 If IsNumeric(strReg_XML) = True Then
                     draw_dWidth = CDbl(strReg_XML)
-                    If draw_dWidth = 1.0 Then OhutToolStripMenuItem.Checked = True
-                    If draw_dWidth = 2.0 Then NormaaliToolStripMenuItem.Checked = True
-                    If draw_dWidth = 3.0 Then PaksuToolStripMenuItem.Checked = True
+                    If draw_dWidth = 0.5 Then OhutToolStripMenuItem.Checked = True
+                    If draw_dWidth = 1.0 Then NormaaliToolStripMenuItem.Checked = True
+                    If draw_dWidth = 2.0 Then PaksuToolStripMenuItem.Checked = True
                 End If
                 If IsNumeric(strSett_XML) = True Then
                     draw_sColor = CSng(strSett_XML)

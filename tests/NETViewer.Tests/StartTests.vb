@@ -6,7 +6,7 @@ Public Class StartTests
         Run(Sub()
                 Assert.Equal("0 / 0", form.lblPage.Text)
                 Assert.True(form.BTN_avaa.Enabled)
-                Assert.True(form.NormaaliToolStripMenuItem.Checked)
+                Assert.True(form.PaksuToolStripMenuItem.Checked)
                 Assert.True(form.SininenToolStripMenuItem.Checked)
                 Assert.False(form.PunainenToolStripMenuItem.Checked)
                 Assert.True(form.RekisteröiToolStripMenuItem_Register.Enabled)
