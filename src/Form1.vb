@@ -12,8 +12,8 @@ Public Class Form1
     Public dHeight As Double = 0
 
     Private Function GET_SETTINGS_AND_REGISTERATION_FROM_FILE() As Boolean
-        Dim strReg_XML As String = ""
-        Dim strSett_XML As String = ""
+        Dim strWidth As String = ""
+        Dim strColor As String = ""
         Dim sTemp As String = ""
         Dim sCounter As Single = 0.0
         Try
@@ -21,20 +21,20 @@ Public Class Form1
             sTemp = ""
             If File.Exists(strPersonalDataFolder & "\NETV_0_ERROR.jpg") = True Then
                 For Each line As String In IO.File.ReadAllLines(strPersonalDataFolder & "\NETV_0_ERROR.jpg")
-                    If sCounter = 0.0 Then strReg_XML = line
-                    If sCounter = 1.0 Then strSett_XML = line
+                    If sCounter = 0.0 Then strWidth = line
+                    If sCounter = 1.0 Then strColor = line
                     If sCounter = 2.0 Then sTemp = line
                     sCounter += 1.0
                 Next
 
-                If IsNumeric(strReg_XML) = True Then
-                    draw_dWidth = CDbl(strReg_XML)
+                If IsNumeric(strWidth) = True Then
+                    draw_dWidth = CDbl(strWidth)
                     If draw_dWidth = 0.5 Then OhutToolStripMenuItem.Checked = True
                     If draw_dWidth = 1.0 Then NormaaliToolStripMenuItem.Checked = True
                     If draw_dWidth = 2.0 Then PaksuToolStripMenuItem.Checked = True
                 End If
-                If IsNumeric(strSett_XML) = True Then
-                    draw_sColor = CSng(strSett_XML)
+                If IsNumeric(strColor) = True Then
+                    draw_sColor = CSng(strColor)
                     If draw_sColor = 1.0 Then PunainenToolStripMenuItem.Checked = True
                     If draw_sColor = 2.0 Then MustaToolStripMenuItem.Checked = True
                     If draw_sColor = 3.0 Then ValkoinenToolStripMenuItem.Checked = True
