@@ -4,8 +4,8 @@ Imports SCVIEWERLib
 Public Class Form1
     Dim m_eLoadedFormat                  As Integer
 
-    Public iChangesWidht(10)        As Long
-    Public iChangeHeight(10)        As Long
+    Public iChangeX(10)             As Long
+    Public iChangeY(10)             As Long
     Public sChangeCount             As Single
 
     Public dWidth As Double = 0
@@ -460,7 +460,6 @@ Public Class Form1
 
     Private Sub BTN_markchanges_Click(sender As Object, e As EventArgs) Handles BTN_markchanges.Click
         Dim csXMLData As String
-        Dim iStart As Single
 
         sChangeCount = 0.0
         FIND_CHANGES()
@@ -472,12 +471,11 @@ Public Class Form1
             csXMLData = csXMLData & "</Header> "
             csXMLData = csXMLData & "<Elements> "
 
-            iStart = 0
             Dim iXval As Single
             Dim iYval As Single
-            For iX As Single = iStart To Math.Min(sChangeCount, 10) - 1
-                iXval = iChangesWidht(iX)
-                iYval = iChangeHeight(iX)
+            For iChange As Single = 0 To Math.Min(sChangeCount, 10) - 1
+                iXval = iChangeX(iChange)
+                iYval = iChangeY(iChange)
                 csXMLData = csXMLData & "<Element>"
                 csXMLData = csXMLData & "<type>Circle</type>"
                 csXMLData = csXMLData & "<boundary "
@@ -520,7 +518,6 @@ Public Class Form1
             Dim intY As Integer
             Dim iMaxWidth   As Integer
             Dim iMaxHeight  As Integer
-            Dim dStart      As DateTime
 
             Dim sCounter As Single
 
@@ -529,10 +526,8 @@ Public Class Form1
             strFullNewPath = strPersonalDataFolder & "\" & strNewFileName
             AxScviewer1.SaveCompareResult(strFullNewPath, "TIFF", 1, 100)
 
-            intY = 1
             intX = 1
-
-            dStart = DateTime.Now
+            intY = 1
 
             Dim bmpResult As Bitmap
             bmpResult = Image.FromFile(strFullNewPath)
@@ -543,24 +538,24 @@ Public Class Form1
             sCounter = 0
 
 
-            Do While intY <= iMaxWidth
-                Do While intX <= iMaxHeight
-                    If bmpResult.GetPixel(intY, intX).ToArgb.ToString <> "-986896" And
-                        bmpResult.GetPixel(intY, intX).ToArgb.ToString <> (-1) Then
+            Do While intX <= iMaxWidth
+                Do While intY <= iMaxHeight
+                    If bmpResult.GetPixel(intX, intY).ToArgb <> -986896 And
+                        bmpResult.GetPixel(intX, intY).ToArgb <> -1 Then
                         If sCounter < 10 Then
-                            iChangesWidht(sCounter) = intY
-                            iChangeHeight(sCounter) = intX
+                            iChangeX(sCounter) = intX
+                            iChangeY(sCounter) = intY
                         End If
-                        intX = intX + 300
                         intY = intY + 300
-                        If intY > iMaxWidth Then intY = iMaxWidth
+                        intX = intX + 300
+                        If intX > iMaxWidth Then intX = iMaxWidth
                         sCounter += 1
                     Else
-                        intX = intX + 3
+                        intY = intY + 3
                     End If
                 Loop
-                intX = 0
-                intY += 3
+                intY = 0
+                intX += 3
             Loop
             bmpResult.Dispose()
             sChangeCount = sCounter
@@ -572,11 +567,7 @@ Public Class Form1
     End Function
 
     Private Sub BTN_search_Click(sender As Object, e As EventArgs) Handles BTN_search.Click
-        Dim bRet As Boolean
-        Dim strText As String
-
-        strText = TXT_search.Text
-        bRet = AxScviewer1.SearchText(strText, 0, False, False)
+        AxScviewer1.SearchText(TXT_search.Text, 0, False, False)
     End Sub
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         If AxScviewer1.CurrentPage > 0 Then
