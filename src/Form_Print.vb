@@ -18,14 +18,14 @@ Public Class Form_Print
     End Sub
 
     Private Sub Button_Print_Click(sender As Object, e As EventArgs) Handles Button_Print.Click
-        Dim seletedPrinter As String
+        Dim selectedPrinter As String
 
         If ListBox_Tulostin.SelectedItem Is Nothing Then Exit Sub
 
-        seletedPrinter = ListBox_Tulostin.SelectedItem.ToString
+        selectedPrinter = ListBox_Tulostin.SelectedItem.ToString
 
         Form1.AxScviewer1.UseDefaultPrinter = False
-        Form1.AxScviewer1.SelectPrinter("", seletedPrinter, "")
+        Form1.AxScviewer1.SelectPrinter("", selectedPrinter, "")
         ' Both page options can be on together.
         Form1.AxScviewer1.PrintCenterOnPaper = CheckBox_CenterPaper.Checked
         Form1.AxScviewer1.PrintFitToPaper = CheckBox_Fit2Page.Checked
